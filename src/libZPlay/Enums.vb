@@ -21,6 +21,31 @@ Namespace libZPlay
     Public Delegate Function TCallbackFunc(objptr As UInteger, user_data As Integer, msg As TCallbackMessage, param1 As UInteger, param2 As UInteger) As Integer
 
     ''' <summary>
+    '''  Specifies the messages that the library sends to a TCallbackFunc
+    ''' </summary>
+    Public Enum TCallbackMessage As Integer
+        MsgStopAsync = &H1
+        MsgPlayAsync = &H2
+        MsgEnterLoopAsync = &H4
+        MsgExitLoopAsync = &H8
+        MsgEnterVolumeSlideAsync = &H10
+        MsgExitVolumeSlideAsync = &H20
+        MsgStreamBufferDoneAsync = &H40
+        MsgStreamNeedMoreDataAsync = &H80
+        MsgNextSongAsync = &H100
+        MsgStop = &H10000
+        MsgPlay = &H20000
+        MsgEnterLoop = &H40000
+        MsgExitLoop = &H80000
+        MsgEnterVolumeSlide = &H100000
+        MsgExitVolumeSlide = &H200000
+        MsgStreamBufferDone = &H400000
+        MsgStreamNeedMoreData = &H800000
+        MsgNextSong = &H1000000
+        MsgWaveBuffer = &H2000000
+    End Enum
+
+    ''' <summary>
     '''  Defines possible start and end positions for stream seeking
     ''' </summary>
     Public Enum TSeekMethod As Integer
