@@ -6,7 +6,7 @@ Imports Google.GData.Client
 Imports Google.YouTube
 
 Partial Public Class MainWindow : Inherits Window
-    Private Async Sub CheckForUpdate()
+    Private Async Sub CheckForUpdate() Handles Me.Loaded
         Try
             Dim newversion As String
             Dim WebClient As New Net.WebClient()
@@ -31,12 +31,14 @@ Partial Public Class MainWindow : Inherits Window
             If e.Key = Key.Enter And String.IsNullOrEmpty(SearchTextBox.Text) Then
                 Dim feed As Feed(Of Video)
                 feed = Await GetYouTubeData("https://gdata.youtube.com/feeds/api/videos?q=&v=2&start-index=1&max-results25", False)
+                VideoList.ItemsSource = feed.Entries
                 VideoList.SelectedIndex = -1
             ElseIf e.Key = Key.Enter Then
                 Dim feed As Feed(Of Video)
                 ' Escaping keeps spaces and ampersands in the term from breaking the query, e.g.
                 ' "cats & dogs" becomes "cats%20%26%20dogs".
                 feed = Await GetYouTubeData("https://gdata.youtube.com/feeds/api/videos?q=" & Uri.EscapeDataString(SearchTextBox.Text) & "&v=2&start-index=1&max-results25", False)
+                VideoList.ItemsSource = feed.Entries
                 VideoList.SelectedIndex = -1
             End If
         Catch ex As Exception

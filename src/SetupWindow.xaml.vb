@@ -13,7 +13,7 @@ Class SetupWindow
 
     Private Sub buttonNext_Click(sender As Object, e As RoutedEventArgs)
         If My.Computer.Network.IsAvailable Then
-            System.Diagnostics.Process.Start("")
+            System.Diagnostics.Process.Start("http://downloads.example/SetupFiles/")
         Else
             ' The white OfflineWindow grid is declared after Welcome in the same cell, so showing
             ' it covers the welcome page.
