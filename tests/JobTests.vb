@@ -33,4 +33,29 @@ Public Class JobTests
         Assert.Equal({"First video", "Second video"}, feed.Entries.Select(Function(video) video.Title))
     End Function
 
+    <Fact>
+    Public Async Function SearchFailsWhenTheFeedAnswersWithAnHttpError() As Task
+        Dim url = Serve(500, "")
+        Await Assert.ThrowsAnyAsync(Of Net.WebException)(Function() GetYouTubeData(url, False))
+    End Function
+
+    <Fact>
+    Public Sub SettingsSavedAreThereOnTheNextLoad()
+        My.Settings.EnableHardwareAcceleration = True
+        My.Settings.EnableAudioEnhancer = False
+        My.Settings.EnableMegaBass = True
+        My.Settings.Save()
+        My.Settings.EnableHardwareAcceleration = False
+        My.Settings.EnableAudioEnhancer = True
+        My.Settings.EnableMegaBass = False
+        My.Settings.Reload()
+        Try
+            Assert.True(My.Settings.EnableHardwareAcceleration)
+            Assert.False(My.Settings.EnableAudioEnhancer)
+            Assert.True(My.Settings.EnableMegaBass)
+        Finally
+            My.Settings.Reset()
+        End Try
+    End Sub
+
 End Class
