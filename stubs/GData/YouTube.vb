@@ -14,14 +14,13 @@ Namespace Google.YouTube
         Public Property Title As String
     End Class
 
+    ''' <summary>Takes the developer key in the library's shape; this stand-in sends none.</summary>
     Public Class YouTubeRequestSettings
         Friend ReadOnly ApplicationName As String
-        Friend ReadOnly DeveloperKey As String
         Public Property AutoPaging As Boolean
 
         Public Sub New(applicationName As String, developerKey As String)
             Me.ApplicationName = applicationName
-            Me.DeveloperKey = developerKey
         End Sub
     End Class
 
@@ -42,7 +41,6 @@ Namespace Google.YouTube
             Do
                 Dim client As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
                 client.Headers.Add("X-GData-Client", Settings.ApplicationName)
-                If Settings.DeveloperKey <> "" Then client.Headers.Add("X-GData-Key", "key=" & Settings.DeveloperKey)
                 Dim page = XDocument.Parse(client.DownloadString(uri)).Root
                 For Each entry In page.Elements(atom + "entry")
                     feed.Entries.Add(New T With {.Title = entry.Element(atom + "title").Value})
