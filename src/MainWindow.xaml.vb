@@ -30,14 +30,14 @@ Partial Public Class MainWindow : Inherits Window
         Try
             If e.Key = Key.Enter And String.IsNullOrEmpty(SearchTextBox.Text) Then
                 Dim feed As Feed(Of Video)
-                feed = Await GetYouTubeData("https://gdata.youtube.com/feeds/api/videos?q=&v=2&start-index=1&max-results25", False)
+                feed = Await GetYouTubeData("https://gdata.youtube.com/feeds/api/videos?q=&v=2&start-index=1&max-results=25", False)
                 VideoList.ItemsSource = feed.Entries
                 VideoList.SelectedIndex = -1
             ElseIf e.Key = Key.Enter Then
                 Dim feed As Feed(Of Video)
                 ' Escaping keeps spaces and ampersands in the term from breaking the query, e.g.
                 ' "cats & dogs" becomes "cats%20%26%20dogs".
-                feed = Await GetYouTubeData("https://gdata.youtube.com/feeds/api/videos?q=" & Uri.EscapeDataString(SearchTextBox.Text) & "&v=2&start-index=1&max-results25", False)
+                feed = Await GetYouTubeData("https://gdata.youtube.com/feeds/api/videos?q=" & Uri.EscapeDataString(SearchTextBox.Text) & "&v=2&start-index=1&max-results=25", False)
                 VideoList.ItemsSource = feed.Entries
                 VideoList.SelectedIndex = -1
             End If

@@ -77,7 +77,7 @@ Class ShareWindow
             ElseIf OutputFileDialog.FilterIndex = 3 Then
                 ' Uses VP8 video and the ogg muxer instead of h264 in mkv.
                 media.AddOption(":sout=#transcode{vcodec=vp8,vb=15000," &
-                                "acodec=ogg,ab=320,channels=2,samplerate=48000}" &
+                                "acodec=vorb,ab=320,channels=2,samplerate=48000}" &
                                 ":std{access=file,mux=ogg,dst=" & OutputFileDialog.FileName)
             ElseIf OutputFileDialog.FilterIndex = 4 Then
                 media.AddOption(":sout=#transcode{vcodec=h264,vb=4000," &

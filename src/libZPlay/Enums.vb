@@ -452,7 +452,7 @@ Namespace libZPlay
         supportSeparateLeftRightVolume = &H8
         supportSync = &H10
         supportSampleAccuratePosition = &H20
-        supportDirectSound = 6
+        supportDirectSound = &H40
     End Enum
 
     ''' <summary>
