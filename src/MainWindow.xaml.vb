@@ -16,8 +16,8 @@ Partial Public Class MainWindow : Inherits Window
                 Case "3.0.2"
                     MessageBox.Show("There aren't any updates available.")
                 Case Else
-                    Dim Window2 As New SetupWindow()
-                    Window2.Show()
+                    Dim Setup As New SetupWindow()
+                    Setup.Show()
             End Select
         Catch ex As Exception
             MessageBox.Show("Can't connect to the update server.")
