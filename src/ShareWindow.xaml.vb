@@ -25,7 +25,7 @@ Class ShareWindow
     Private Sub timerPosition_Tick(sender As System.Object, e As System.EventArgs)
         ' Position is libVLC's 0-to-1 fraction, which matches the bar's range of 0 to 1. A value
         ' of 0.25 fills a quarter of the bar.
-        progressEncoder.Value = Convert.ToDouble(MediaEncoder.Position)
+        progressEncoder.Value = MediaEncoder.Position
 
         ' Once the encoder reports Ended, the window closes and the folder holding the output file
         ' is opened in the shell.
