@@ -1,7 +1,7 @@
 Imports QuickPlay.YouTube
 Imports Xunit
 
-Public Class JobTests
+Public Class QuickPlayTests
 
     ''' <summary>Answers one request on 127.0.0.1 with the status and body given, and returns the URL.</summary>
     Private Shared Function Serve(status As Integer, body As String) As String
